@@ -578,7 +578,7 @@ Public Class frm品番情報
         gudtMeisai(intIndex).intHINKUBN2 = fncCheck_CInt(txt品番区分.Text)
         gudtMeisai(intIndex).strHINKUBNNM = lbl品番区分_NM.Text
 
-        gudtMeisai(intIndex).strKISETUNM = txt季節.Text
+        gudtMeisai(intIndex).strKISETUNM = lbl季節_NM.Text
         gudtMeisai(intIndex).intLABELNO = fncCheck_CInt(txtタグ種別.Text)
 
 

@@ -171,6 +171,65 @@ Module modST0301
 	Public gintIniHINKUBUN As Integer
 	Public gintUseMaker As Integer
 	Public gblnNewRow As Boolean
+	' 名　称　：季節のSNAMEメインキー
+	Public Const C_SNAME_季節 As Integer = 10
+
+	'====================================================================================================
+	' 機能：プログラム開始
+	' 引数：args(0)=部門CD args(1)=品番 args(2)=品番名称
+	' 備考：新規行1, 2, 3...の品番情報をキャンセルまで入力し、保存した行を標準出力へ書く。
+	'       続けて分配店舗をキャンセルまで選択し、選んだ店舗を書く。
+	'====================================================================================================
+	Public Sub Main(ByVal args() As String)
+		Dim strArg(2) As String
+		Dim strMSG As String
+
+		gobjCommDB = New clsCommDB.mclsCommDB
+		If fncStartMain() = False Then
+			Return
+		End If
+		strMSG = fncInitDB()
+		If strMSG <> "" Then
+			MessageBox.Show(strMSG, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+			Return
+		End If
+
+		subMF_Index_Get_Tenpo()
+		subMF_Index_Get_Siire()
+		subMF_Index_Get_Tanto()
+		subMF_Index_Get_Bumon()
+		subMF_Index_Get_Label()
+		subMF_Index_Get_事業部()
+		subMF_Index_Get_Maker()
+		subMF_Index_Get_その他名(gdtb季節, C_SNAME_季節)
+
+		Array.Copy(args, strArg, Math.Min(args.Length, strArg.Length))
+		ReDim gudtMeisai(C_MAX_GYO)
+		gblnNewRow = True
+		For gintIndex = 1 To C_MAX_GYO
+			Using frm As New frm品番情報
+				frm.lblITEM.Text = strArg(0)
+				frm.lbl品番.Text = strArg(1)
+				frm.lbl品番名称.Text = strArg(2)
+				If frm.ShowDialog() <> DialogResult.Yes Then
+					Exit For
+				End If
+			End Using
+			With gudtMeisai(gintIndex)
+				Console.WriteLine(String.Join(vbTab, gintIndex, .intMAKER, .intKISETU, .strKISETUNM, .intITAK, _
+					.intKIKAKCD1, .intKIKAKCD2, .intKIKAKCD3, .intKIKAKCD4, .intKIKAKCD5, .intKIKAKCD6, _
+					.intHINKUBN1, .intHINKUBN2, .strHINKUBNNM, .intLABELNO, .strBumonNm))
+			End With
+		Next
+
+		Do While fncShowAllTenpo(1, glst対象店舗)
+			Console.WriteLine("分配店舗")
+			For Each udtTenpo As DistriTenpo In glst対象店舗
+				Console.WriteLine(udtTenpo.strCD & vbTab & udtTenpo.strNM)
+			Next
+		Loop
+	End Sub
+
 	'====================================================================================================
 	' 機能：プログラムMainＦｕｎｃ
 	' 返値：TrueorＦalse

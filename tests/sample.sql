@@ -1,0 +1,47 @@
+-- Sample data for the tests and the README's start: company 1, and a company 2 without SYSTM.
+INSERT INTO SYSTM VALUES (1, 1, 20260101);
+
+-- 999/62: VALUE1 = default category, VALUE2 = 1 shows the brand row
+INSERT INTO SNAME VALUES (1, 999, 62, '品番区分・ブランド', 2, 1);
+-- 10: seasons; 20: the categories of BUMON.HINKUBN 20. SUB 0 is the list's own name.
+INSERT INTO SNAME VALUES (1, 10, 0, '季節', 0, 0);
+INSERT INTO SNAME VALUES (1, 10, 1, '春', 0, 0);
+INSERT INTO SNAME VALUES (1, 10, 2, '夏', 0, 0);
+INSERT INTO SNAME VALUES (1, 10, 3, '秋', 0, 0);
+INSERT INTO SNAME VALUES (1, 10, 4, '冬', 0, 0);
+INSERT INTO SNAME VALUES (1, 20, 0, '品番区分', 0, 0);
+INSERT INTO SNAME VALUES (1, 20, 1, '定番', 0, 0);
+INSERT INTO SNAME VALUES (1, 20, 2, '企画', 0, 0);
+INSERT INTO SNAME VALUES (1, 20, 3, 'セール', 0, 0);
+
+INSERT INTO BUMON VALUES (1, 10, 'レディース', 20, 0);
+INSERT INTO BUMON VALUES (1, 20, 'メンズ', 20, 1);
+
+-- KIKAKMEIS 0 names the six details of a department; its items are above 0.
+INSERT INTO KIKAK VALUES (1, 10, 1, 0, 'アイテム');
+INSERT INTO KIKAK VALUES (1, 10, 2, 0, '素材');
+INSERT INTO KIKAK VALUES (1, 10, 3, 0, '柄');
+INSERT INTO KIKAK VALUES (1, 10, 4, 0, '丈');
+INSERT INTO KIKAK VALUES (1, 10, 5, 0, '袖');
+INSERT INTO KIKAK VALUES (1, 10, 6, 0, '襟');
+INSERT INTO KIKAK VALUES (1, 10, 1, 1, 'ブラウス');
+INSERT INTO KIKAK VALUES (1, 10, 1, 2, 'スカート');
+INSERT INTO KIKAK VALUES (1, 10, 2, 1, '綿');
+INSERT INTO KIKAK VALUES (1, 10, 2, 2, '麻');
+INSERT INTO KIKAK VALUES (1, 20, 1, 0, 'アイテム');
+INSERT INTO KIKAK VALUES (1, 20, 1, 1, 'ジャケット');
+
+INSERT INTO TENPO VALUES (1, 1, '本店', 0);
+INSERT INTO TENPO VALUES (1, 2, '駅前店', 0);
+INSERT INTO TENPO VALUES (1, 3, '郊外店', 0);
+INSERT INTO TENPO VALUES (1, 90, '婦人事業部', 1);
+INSERT INTO TENPO VALUES (2, 1, '他社店', 0);
+
+INSERT INTO SIIRE VALUES (1, 100, 'A商事');
+INSERT INTO SIIRE VALUES (1, 200, 'B繊維');
+INSERT INTO TANTO VALUES (1, 1, '山田');
+INSERT INTO TANTO VALUES (1, 2, '佐藤');
+INSERT INTO LBCNT VALUES (1, 1, '通常タグ');
+INSERT INTO LBCNT VALUES (1, 2, 'セールタグ');
+INSERT INTO MAKER VALUES (1, 1, 'ブランドA');
+INSERT INTO MAKER VALUES (1, 2, 'ブランドB');
