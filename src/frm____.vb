@@ -107,6 +107,10 @@ Public Class frm品番情報
         Dim blnSub As Boolean
         Dim intHINKUBN1 As Integer '最上位階層の品番区分コード
 
+        ' Starts at 0 so the sample text from the designer is never shown nor saved; subInitValue
+        ' then loads the row's value where the brand is shown.
+        txtMaker.Text = "0"
+
         ' Brand controls stay hidden unless this setting is 1. While hidden, the brand is skipped
         ' in focus stops and in validation.
         If gintUseMaker = 1 Then
@@ -117,9 +121,6 @@ Public Class frm品番情報
                 .Visible = True
             End With
 
-            ' Starts at 0 so the sample text from the designer is never shown; subInitValue then
-            ' loads the row's value.
-            txtMaker.Text = "0"
             lblMakerNM.Text = ""
             lblMakerCD.Visible = True
             txtMaker.Visible = True

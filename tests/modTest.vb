@@ -22,7 +22,9 @@ Friend Module modTest
 
     ''' <summary>
     ''' Runs body and hands each form that it shows, message boxes included, to the next answer, on
-    ''' the second timer tick after the form appears. Forms still open after 20 s are closed, so a
+    ''' the second timer tick after the form appears. The answer runs outside the tick, so that the
+    ''' timer goes on for the message boxes it opens; a form shown again after its answer is a new
+    ''' showing. Forms still open after 20 s are closed, so a
     ''' broken job fails instead of hanging.
     ''' </summary>
     Friend Sub subAnswer(ByVal body As Action, ByVal ParamArray answers() As Action(Of Form))
@@ -45,7 +47,11 @@ Friend Module modTest
                 Next
                 Dim frmTop As Form = seen.Keys.OrderBy(Function(f) seen(f)).FirstOrDefault()
                 If frmTop IsNot Nothing AndAlso seen(frmTop) = 2 AndAlso queue.Count > 0 Then
-                    queue.Dequeue()(frmTop)
+                    Dim answer As Action(Of Form) = queue.Dequeue()
+                    frmTop.BeginInvoke(Sub()
+                                           answer(frmTop)
+                                           seen.Remove(frmTop)
+                                       End Sub)
                 End If
             End Sub
         tmr.Start()
