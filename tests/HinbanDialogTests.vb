@@ -8,16 +8,6 @@ Public Class HinbanDialogTests
         ReDim gudtMeisai(C_MAX_GYO)
     End Sub
 
-    Private Shared Sub subFill(ByVal f As frm品番情報)
-        subType(f.txtMaker, "2")
-        subType(f.txt季節, "1")
-        subType(f.txt買取委託, "1")
-        subType(f.txt詳細1, "1")
-        subType(f.txt詳細2, "2")
-        subType(f.txt品番区分, "3")
-        subType(f.txtタグ種別, "2")
-    End Sub
-
     <Fact>
     Public Sub F12SavesTheRow()
         Dim strShown() As String = Nothing
@@ -146,7 +136,7 @@ Public Class HinbanDialogTests
         Assert.Equal({"2", "ブランドB", "False"}, strAfterCancel)
     End Sub
 
-    ' The Designer's boxes: digits only, Enter moves on, an empty box takes its default, and a
+    ' The Designer's boxes: digits only, the text selected on entry, Enter moves on, an empty box takes its default, and a
     ' value out of range shows the message and keeps the focus.
     <Fact>
     Public Sub NnsTextBoxTakesDigitsAndChecksOnLeaving()
@@ -155,6 +145,7 @@ Public Class HinbanDialogTests
         Dim strMSG As String = ""
         Dim e As New ComponentModel.CancelEventArgs
         Dim strDefault As String = ""
+        Dim intSelected As Integer
         fncShow品番情報(1, "10",
             Sub(frm)
                 Dim f As frm品番情報 = DirectCast(frm, frm品番情報)
@@ -164,6 +155,7 @@ Public Class HinbanDialogTests
                     blnHandled.Add(k.Handled)
                 Next
                 f.txt季節.Focus()
+                intSelected = f.txt季節.SelectionLength
                 subRaise(f.txt季節, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                 strNext = f.ActiveControl.Name
                 f.txt詳細1.Text = ""
@@ -179,6 +171,7 @@ Public Class HinbanDialogTests
                 frm.Close()
             End Sub)
         Assert.Equal({False, True, True, True}, blnHandled)
+        Assert.Equal(1, intSelected)
         Assert.Equal("txt買取委託", strNext)
         Assert.Equal("0", strDefault)
         Assert.True(e.Cancel)

@@ -62,15 +62,8 @@ Public Class StartTests
         Try
             subAnswer(Sub() Main({"10", "A-001", "ブラウス"}),
                       Sub(frm)
-                          Dim f As frm品番情報 = DirectCast(frm, frm品番情報)
-                          subType(f.txtMaker, "1")
-                          subType(f.txt季節, "3")
-                          subType(f.txt買取委託, "1")
-                          subType(f.txt詳細1, "2")
-                          subType(f.txt詳細2, "1")
-                          subType(f.txt品番区分, "1")
-                          subType(f.txtタグ種別, "2")
-                          f.btn設定.PerformClick()
+                          subFill(DirectCast(frm, frm品番情報))
+                          DirectCast(frm, frm品番情報).btn設定.PerformClick()
                       End Sub,
                       Sub(frm) DirectCast(frm, frm品番情報).btn設定.PerformClick(),
                       Sub(frm) DirectCast(frm, frm品番情報).btnClose.PerformClick(),
@@ -85,8 +78,8 @@ Public Class StartTests
         Finally
             Console.SetOut(stdout)
         End Try
-        Assert.Equal({"1	1	3	秋	1	2	1	0	0	0	0	20	1	定番	2	レディース",
-                      "2	1	3	秋	0	2	1	0	0	0	0	20	1	定番	2	レディース",
+        Assert.Equal({"1	2	1	春	1	1	2	0	0	0	0	20	3	セール	2	レディース",
+                      "2	2	1	春	0	1	2	0	0	0	0	20	3	セール	2	レディース",
                       "分配店舗", "1	本店", "3	郊外店"},
                      output.ToString().Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries))
     End Sub

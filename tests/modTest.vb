@@ -88,6 +88,19 @@ Friend Module modTest
     End Sub
 
     ''' <summary>
+    ''' Fills every box of department 10's dialog with a code that passes.
+    ''' </summary>
+    Friend Sub subFill(ByVal f As frm品番情報)
+        subType(f.txtMaker, "2")
+        subType(f.txt季節, "1")
+        subType(f.txt買取委託, "1")
+        subType(f.txt詳細1, "1")
+        subType(f.txt詳細2, "2")
+        subType(f.txt品番区分, "3")
+        subType(f.txtタグ種別, "2")
+    End Sub
+
+    ''' <summary>
     ''' Opens frm品番情報 on row intRow of department strBumon, as Sub Main does, with the answers given.
     ''' </summary>
     Friend Function fncShow品番情報(ByVal intRow As Integer, ByVal strBumon As String, ByVal ParamArray answers() As Action(Of Form)) As DialogResult
