@@ -318,8 +318,8 @@ Public Class frm品番情報
     Private Sub cboMaker_DropDown(sender As Object, e As EventArgs) Handles cboMaker.DropDown
         With cboMaker
             ' The closed combo is 20 wide, showing only the arrow. The name label's width is added
-            ' while the list is open so the names can be read, and the other handlers take it off
-            ' again.
+            ' while the list is open so the names can be read, and the other handlers set it back
+            ' to the gap before the label, so a pick or a close that comes twice keeps that width.
             .Width += lblMakerNM.Width
         End With
 
@@ -328,7 +328,7 @@ Public Class frm品番情報
     ' ブランドドロップダウン後処理
     Private Sub cboMaker_DropDownClosed(sender As Object, e As EventArgs) Handles cboMaker.DropDownClosed
         With cboMaker
-            .Width = .Width - lblMakerNM.Width
+            .Width = lblMakerNM.Left - .Left
         End With
         txt季節.Focus()
     End Sub
@@ -342,7 +342,7 @@ Public Class frm品番情報
         lblMakerNM.Text = gdtbMaker.Rows(cboMaker.SelectedIndex).Item("NM").ToString
 
         With cboMaker
-            .Width = .Width - lblMakerNM.Width
+            .Width = lblMakerNM.Left - .Left
         End With
 
         txt季節.Focus()
@@ -360,7 +360,7 @@ Public Class frm品番情報
     ' 季節ドロップダウン後処理
     Private Sub cbo季節_DropDownClosed(sender As Object, e As EventArgs) Handles cbo季節.DropDownClosed
         With cbo季節
-            .Width = .Width - lbl季節_NM.Width
+            .Width = lbl季節_NM.Left - .Left
         End With
     End Sub
 
@@ -371,7 +371,7 @@ Public Class frm品番情報
         lbl季節_NM.Text = gdtb季節.Rows(cbo季節.SelectedIndex).Item("NM").ToString
 
         With cbo季節
-            .Width = .Width - lbl季節_NM.Width
+            .Width = lbl季節_NM.Left - .Left
         End With
 
         txt買取委託.Focus()
@@ -387,7 +387,7 @@ Public Class frm品番情報
     ' 買取委託ドロップダウン後処理
     Private Sub cbo買取委託_DropDownClosed(sender As Object, e As EventArgs) Handles cbo買取委託.DropDownClosed
         With cbo買取委託
-            .Width = .Width - lbl買取委託_NM.Width
+            .Width = lbl買取委託_NM.Left - .Left
         End With
     End Sub
 
@@ -399,7 +399,7 @@ Public Class frm品番情報
         lbl買取委託_NM.Text = cbo買取委託.Text.Trim
 
         With cbo買取委託
-            .Width = .Width - lbl買取委託_NM.Width
+            .Width = lbl買取委託_NM.Left - .Left
         End With
 
         txt詳細1.Focus()
@@ -420,7 +420,7 @@ Public Class frm品番情報
         Dim intIndex As Integer
         intIndex = CInt(DirectCast(sender, Control).Tag)
         With mcbo詳細(intIndex)
-            .Width = .Width - mlbl詳細_NM(intIndex).Width
+            .Width = mlbl詳細_NM(intIndex).Left - .Left
         End With
     End Sub
 
@@ -429,7 +429,7 @@ Public Class frm品番情報
         Dim intIndex As Integer
         intIndex = CInt(DirectCast(sender, Control).Tag)
         With mcbo詳細(intIndex)
-            .Width -= mlbl詳細_NM(intIndex).Width
+            .Width = mlbl詳細_NM(intIndex).Left - .Left
         End With
         ' Reads from the same gdtbKIKAK table that was passed with this combo in Load. Both must
         ' list the same rows in the same order.
@@ -469,7 +469,7 @@ Public Class frm品番情報
     ' 品番区分ドロップダウン後処理
     Private Sub cbo品番区分_DropDownClosed(sender As Object, e As EventArgs) Handles cbo品番区分.DropDownClosed
         With cbo品番区分
-            .Width = .Width - lbl品番区分_NM.Width
+            .Width = lbl品番区分_NM.Left - .Left
         End With
     End Sub
 
@@ -480,7 +480,7 @@ Public Class frm品番情報
         lbl品番区分_NM.Text = gdtb品番区分名.Rows(cbo品番区分.SelectedIndex).Item("NM").ToString
 
         With cbo品番区分
-            .Width = .Width - lbl品番区分_NM.Width
+            .Width = lbl品番区分_NM.Left - .Left
         End With
 
         txtタグ種別.Focus()
@@ -497,7 +497,7 @@ Public Class frm品番情報
     ' タグ種別ドロップダウン後処理
     Private Sub cboタグ種別_DropDownClosed(sender As Object, e As EventArgs) Handles cboタグ種別.DropDownClosed
         With cboタグ種別
-            .Width = .Width - lblタグ種別_NM.Width
+            .Width = lblタグ種別_NM.Left - .Left
         End With
     End Sub
 
@@ -508,7 +508,7 @@ Public Class frm品番情報
         lblタグ種別_NM.Text = gdtbLABEL.Rows(cboタグ種別.SelectedIndex).Item("NM").ToString
 
         With cboタグ種別
-            .Width = .Width - lblタグ種別_NM.Width
+            .Width = lblタグ種別_NM.Left - .Left
         End With
         btn設定.Focus()
     End Sub

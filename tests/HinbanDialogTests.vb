@@ -177,4 +177,24 @@ Public Class HinbanDialogTests
         Assert.True(e.Cancel)
         Assert.Equal("入力の値が正しくありません", strMSG)
     End Sub
+    ' A brand clicked in the opened list is set, and the combo is back at its closed width.
+    <Fact>
+    Public Sub BrandPickedFromTheListKeepsTheComboWidth()
+        Dim intWidth() As Integer = Nothing
+        Dim strPicked() As String = Nothing
+        fncShow品番情報(1, "10",
+            Sub(frm)
+                Dim f As frm品番情報 = DirectCast(frm, frm品番情報)
+                Dim intClosed As Integer = f.cboMaker.Width
+                f.cboMaker.DroppedDown = True
+                ' Mono's list of an open combo, clicked on its second row.
+                Dim lst As Control = DirectCast(GetType(ComboBox).GetField("listbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f.cboMaker), Control)
+                subRaise(lst, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, f.cboMaker.ItemHeight + 2, 0))
+                intWidth = {intClosed, f.cboMaker.Width}
+                strPicked = {f.txtMaker.Text, f.lblMakerNM.Text}
+                f.btnClose.PerformClick()
+            End Sub)
+        Assert.Equal({"2", "ブランドB"}, strPicked)
+        Assert.Equal(intWidth(0), intWidth(1))
+    End Sub
 End Class
