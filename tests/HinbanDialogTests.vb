@@ -177,6 +177,7 @@ Public Class HinbanDialogTests
         Assert.True(e.Cancel)
         Assert.Equal("入力の値が正しくありません", strMSG)
     End Sub
+
     ' A brand clicked in the opened list is set, and the combo is back at its closed width.
     <Fact>
     Public Sub BrandPickedFromTheListKeepsTheComboWidth()
