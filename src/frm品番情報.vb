@@ -800,7 +800,7 @@ Public Class frm品番情報
                 intCD = fncCheck_CInt(txtMaker.Text)
                 strMasterNM = fncGetNM_MyTable(gdtbMaker, intCD)
                 ' Any code not found fails while the brand is visible, 0 included.
-                If CStr(strMasterNM) = "未登録" Then
+                If strMasterNM = C_NM_NG Then
                     Return 30
                 End If
             End If
@@ -810,7 +810,7 @@ Public Class frm品番情報
             intCD = fncCheck_CInt(txt季節.Text)
             strMasterNM = fncGetNM_MyTable(gdtb季節, intCD)
             ' A season of 0 is accepted; only a non-zero code missing from the table fails.
-            If CStr(strMasterNM) = "未登録" AndAlso 0 < intCD Then
+            If strMasterNM = C_NM_NG AndAlso 0 < intCD Then
                 Return 1
             End If
             '---Kisetu --- end
@@ -828,7 +828,7 @@ Public Class frm品番情報
             ' its table.
             If (gobjBumon.mudtBUMON(0).mintZONE <> 0 OrElse 0 <> intCD) Then
                 strMasterNM = fncGetNM_MyTable(gdtbKIKAK(1), intCD)
-                If CStr(strMasterNM) = "未登録" Then
+                If strMasterNM = C_NM_NG Then
                     Return 11
                 End If
             End If
@@ -843,7 +843,7 @@ Public Class frm品番情報
                     Return 12
                 End If
             Else
-                If ("未登録" = fncGetNM_MyTable(gdtbKIKAK(2), intCD)) Then
+                If (C_NM_NG = fncGetNM_MyTable(gdtbKIKAK(2), intCD)) Then
                     Return 12
                 End If
             End If
@@ -857,7 +857,7 @@ Public Class frm品番情報
                     Return 13
                 End If
             Else
-                If ("未登録" = fncGetNM_MyTable(gdtbKIKAK(3), intCD)) Then
+                If (C_NM_NG = fncGetNM_MyTable(gdtbKIKAK(3), intCD)) Then
                     Return 13
                 End If
             End If
@@ -872,7 +872,7 @@ Public Class frm品番情報
                     Return 14
                 End If
             Else
-                If ("未登録" = fncGetNM_MyTable(gdtbKIKAK(4), intCD)) Then
+                If (C_NM_NG = fncGetNM_MyTable(gdtbKIKAK(4), intCD)) Then
                     Return 14
                 End If
             End If
@@ -886,7 +886,7 @@ Public Class frm品番情報
                     Return 15
                 End If
             Else
-                If ("未登録" = fncGetNM_MyTable(gdtbKIKAK(5), intCD)) Then
+                If (C_NM_NG = fncGetNM_MyTable(gdtbKIKAK(5), intCD)) Then
                     Return 15
                 End If
             End If
@@ -899,7 +899,7 @@ Public Class frm品番情報
                     Return 16
                 End If
             Else
-                If ("未登録" = fncGetNM_MyTable(gdtbKIKAK(6), intCD)) Then
+                If (C_NM_NG = fncGetNM_MyTable(gdtbKIKAK(6), intCD)) Then
                     Return 16
                 End If
             End If
@@ -909,7 +909,7 @@ Public Class frm品番情報
             intCD = fncCheck_CInt(txt品番区分.Text)
             ' Category and tag type have no zero exception; the code must exist in the table.
             strMasterNM = fncGetNM_MyTable(gdtb品番区分名, intCD)
-            If CStr(strMasterNM) = "未登録" Then
+            If strMasterNM = C_NM_NG Then
                 Return 20
             End If
             '---HINKUBUN　--- end
@@ -917,7 +917,7 @@ Public Class frm品番情報
             '---LABELNO　--- Start
             intCD = fncCheck_CInt(txtタグ種別.Text)
             strMasterNM = fncGetNM_MyTable(gdtbLABEL, intCD)
-            If CStr(strMasterNM) = "未登録" Then
+            If strMasterNM = C_NM_NG Then
                 Return 21
             End If
             '---LABELNO　--- end
