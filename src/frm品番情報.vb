@@ -280,7 +280,6 @@ Public Class frm品番情報
 
     ' 買取委託のバリデート処理
     Private Sub txt買取委託_Validated(sender As Object, e As System.EventArgs) Handles txt買取委託.Validated
-        Dim intSub As Integer = fncCheck_CInt(txt買取委託.Text)
         ' Only the exact texts "0" and "1" are valid, and each matches the item index in cbo買取委託.
         ' Any other text, such as "00" or an empty box, shows 未 登 録.
         If txt買取委託.Text = "0" Then
