@@ -3,7 +3,7 @@ Imports System.Reflection
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Starts the program's globals as Sub Main does, and answers the dialogs that a job opens.
+''' Starts the program's globals as Sub Main does, and answers the dialogs that a test opens.
 ''' </summary>
 Friend Module modTest
 
@@ -25,7 +25,7 @@ Friend Module modTest
     ''' the second timer tick after the form appears. The answer runs outside the tick, so that the
     ''' timer goes on for the message boxes it opens; a form shown again after its answer is a new
     ''' showing. Forms still open after 20 s are closed, so a
-    ''' broken job fails instead of hanging.
+    ''' broken test fails instead of hanging.
     ''' </summary>
     Friend Sub subAnswer(ByVal body As Action, ByVal ParamArray answers() As Action(Of Form))
         Dim queue As New Queue(Of Action(Of Form))(answers)
